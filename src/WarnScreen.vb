@@ -44,6 +44,7 @@ Public NotInheritable Class WarnScreen
         ' Starting at the screen height puts the form just below the visible area, in place of the
         ' CenterScreen start position.
         Me.Top = MaxHeight
+        Me.StartPosition = FormStartPosition.Manual
     End Sub
 
 
