@@ -669,7 +669,7 @@ Public NotInheritable Class Timemachine
             strDate = FileIO.FileSystem.GetFileInfo("InfoFileOne.txt").CreationTime.ToString
             For i = 1 To strDate.Length
                 CreDT = Mid(strDate, i, 1)
-                If CreDT = ":" Or CreDT = " " Then
+                If CreDT = ":" Or CreDT = " " Or CreDT = "/" Then
                     CreDT = "-"
                 End If
                 strRet += CreDT
