@@ -31,11 +31,15 @@ Public Class TimemachineTests
         Return Main
     End Function
 
-    <Fact>
-    Public Sub StartWithoutRegistrationAsksToRegister()
-        Dim Main = Started()
+    ' Unregistered: the prompt is shown and the usage timer stays off.
+    Private Sub AssertUnregistered(Main As Global.Timemachine.Timemachine)
         Assert.Equal(Prompt, Main.LabelInfo.Text)
         Assert.False(Main.TimerNow.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub StartWithoutRegistrationAsksToRegister()
+        AssertUnregistered(Started())
     End Sub
 
     <Fact>
@@ -43,9 +47,7 @@ Public Class TimemachineTests
         File.WriteAllText("Date.txt", "ABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZ")
         File.WriteAllText("Register.txt", "1234567890")
         File.WriteAllText("InfoFileOne.txt", "")
-        Dim Main = Started()
-        Assert.Equal(Prompt, Main.LabelInfo.Text)
-        Assert.False(Main.TimerNow.Enabled)
+        AssertUnregistered(Started())
     End Sub
 
     <Fact>
