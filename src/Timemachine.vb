@@ -141,12 +141,12 @@ Public NotInheritable Class Timemachine
             Return
         End Try
         strDateTime = Mid(str, 1, OpenDateTime.Length)
-        If IsDate(CDate(strDateTime)) = True Then
+        If IsDate(strDateTime) = True Then
             WriteTimeStrOK = True
         Else : WriteTimeStrOK = False
         End If
         strDateTime = Mid(str, OpenDateTime.Length + 2, OpenDateTime.Length)
-        If IsDate(CDate(strDateTime)) = True Then
+        If IsDate(strDateTime) = True Then
             WriteTimeStrOK = True
         Else : WriteTimeStrOK = False
         End If
@@ -222,10 +222,10 @@ Public NotInheritable Class Timemachine
     Private Sub CountDateNow()
         TheTimeSpanNow = Now() - CDate(OpenDateTime)
 
-        TheDateNow = CDate(TheTimeSpanNow.Hours & ":" & TheTimeSpanNow.Minutes & ":" & TheTimeSpanNow.Seconds)
+        TheDateNow = Format(Int(TheTimeSpanNow.TotalHours), "00") & ":" & Format(TheTimeSpanNow.Minutes, "00") & ":" & Format(TheTimeSpanNow.Seconds, "00")
     End Sub
     Private Sub CountDateSum()
-        TheDateSum = CDate(TheTimeSpanSumNow.Hours & ":" & TheTimeSpanSumNow.Minutes & ":" & TheTimeSpanSumNow.Seconds)
+        TheDateSum = Format(Int(TheTimeSpanSumNow.TotalHours), "00") & ":" & Format(TheTimeSpanSumNow.Minutes, "00") & ":" & Format(TheTimeSpanSumNow.Seconds, "00")
     End Sub
     Private Sub TimerNow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerNow.Tick
         CountDateNow()

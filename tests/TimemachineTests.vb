@@ -108,15 +108,17 @@ Public Class TimemachineTests
 
     <Fact>
     Public Sub UsageCountsEarlierSessionsAndWarnsAfterAnHour()
-        Dim First As String = "12-14-2026 08:00:00 12-14-2026 09:00:00"
+        Dim First As String = "12-13-2026 08:00:00 12-14-2026 09:00:00"
         Dim Second As String = "12-14-2026 10:00:00 12-14-2026 10:30:00"
         File.WriteAllText("InfoFileOne.txt", First & vbNewLine & Second & vbNewLine)
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Warn.jpg"), "Warn.jpg")
+        File.WriteAllText("InfoFileTwo.txt", "")
         Dim Main = Started()
 
+        Handle(Main, "CheckWriteTime")
         Handle(Main, "WriteTime")
         Handle(Main, "BeginContent")
-        Assert.InRange(CDate(Main.LabelSum.Text).TimeOfDay, New TimeSpan(1, 30, 0), New TimeSpan(1, 31, 0))
+        Assert.StartsWith("25:30:0", Main.LabelSum.Text)
         Assert.Contains("Other:" & vbNewLine & Second.Replace(" 12", "  12") & vbNewLine & First.Replace(" 12", "  12") & vbNewLine, Main.LabelInfo.Text)
 
         For Tick As Integer = 1 To 719
