@@ -512,7 +512,7 @@ Public NotInheritable Class Timemachine
 
                     Dim DiffDate As TimeSpan = CDate(OpenDateTime) - CDate(DateTwo)
 
-                    If DiffDate.Minutes < CDbl(Mid(strUseTime, strUseTime.Length - 2 + 1, 2)) Then
+                    If DiffDate.TotalMinutes < CDbl(Mid(strUseTime, strUseTime.Length - 2 + 1, 2)) Then
                         JavaCancelFile = True
                         OpenDateTime = DateOne
                         OpenTime = Mid(DateOne, 12, OpenTime.Length)
