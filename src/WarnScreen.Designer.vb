@@ -2,13 +2,14 @@
 Partial Class WarnScreen
     Inherits System.Windows.Forms.Form
 
-    'Form overrides dispose to clean up the component list.
+    'Form overrides dispose to clean up the component list and release the warn picture's file.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            If disposing AndAlso PicBoxWarn.BackgroundImage IsNot Nothing Then PicBoxWarn.BackgroundImage.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try
