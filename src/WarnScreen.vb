@@ -14,9 +14,6 @@ Public NotInheritable Class WarnScreen
 
     Private Sub WarnScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim MyPath As System.String = FileIO.FileSystem.CurrentDirectory
-        Dim MoneyPicOri As Image = Nothing
-        Dim MoneyPicRESIZE As Image = Nothing
         'Using Downloading From Server New PIC.
         Dim wc As New System.Net.WebClient
         Dim cache As New System.Net.CredentialCache
@@ -31,16 +28,13 @@ Public NotInheritable Class WarnScreen
         ' Download errors are swallowed, so any WarnWWW.jpg from an earlier run is shown instead.
         ' Both file names resolve against the current directory.
         If FileIO.FileSystem.FileExists("WarnWWW.jpg") = True Then
-            MoneyPicRESIZE = Image.FromFile("WarnWWW.jpg")
-            PicBoxWarn.BackgroundImage = MoneyPicRESIZE
+            PicBoxWarn.BackgroundImage = Image.FromFile("WarnWWW.jpg")
         Else
-            MoneyPicOri = Image.FromFile("Warn.jpg")
-            PicBoxWarn.BackgroundImage = MoneyPicOri
+            PicBoxWarn.BackgroundImage = Image.FromFile("Warn.jpg")
         End If
 
 
-        Dim sz As Size = System.Windows.Forms.SystemInformation.PrimaryMonitorSize
-        MaxHeight = sz.Height
+        MaxHeight = System.Windows.Forms.SystemInformation.PrimaryMonitorSize.Height
         ' Starting at the screen height puts the form just below the visible area, in place of the
         ' CenterScreen start position.
         Me.Top = MaxHeight
