@@ -112,7 +112,7 @@ Public NotInheritable Class Timemachine
         Registering()
     End Sub
 
-    Private Sub PicBoxLogoMiniDwon_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicBoxLogoMiniDown.MouseLeave
+    Private Sub PicBoxLogoMiniDown_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles PicBoxLogoMiniDown.MouseLeave
         PicBoxLogoMiniUp.Visible = True
         PicBoxLogoMiniDown.Visible = False
     End Sub
@@ -245,7 +245,7 @@ Public NotInheritable Class Timemachine
         End If
     End Sub
 
-    Private Function ISIntenet() As Boolean
+    Private Function IsInternet() As Boolean
 
     End Function
 
