@@ -167,16 +167,13 @@ Public NotInheritable Class Timemachine
         Dim A As Integer
         Dim NewDate As Date
         Dim OldDate As Date
-        Dim strOAddn As String
-        Dim strNAddn As String
+        Dim strNewDate As String
+        Dim strOldDate As String
         Dim AddnLength As Integer
-        Dim strAddn As String
-        Dim AddnLong As Integer
         Dim AddnBegin As Integer
         Dim AddnTimespan As TimeSpan
-        Dim strAddnOne As String
         Dim Num As Integer
-        Dim strAddnTwo As String
+        Dim strRecentSessions As String
         Dim strColl As Collection
         Dim i As Integer
         FileIO.FileSystem.CurrentDirectory = AppDir
@@ -186,19 +183,18 @@ Public NotInheritable Class Timemachine
             str = FileIO.FileSystem.ReadAllText(InfoFileOne.FullName)
             AddnLength = str.Length
             AddnBegin = 1
-            AddnLong = DateTimeLong
             strColl = New Collection
             i = AddnLength / ToDayString.Length
-            strAddnTwo = Nothing
+            strRecentSessions = Nothing
             Num = 5
 
 
             Do Until AddnLength <= AddnBegin
-                strNAddn = Mid(str, AddnBegin, AddnLong)
-                strOAddn = Mid(str, (AddnLong + AddnBegin + 1), AddnLong)
-                strColl.Add((strNAddn & "  " & strOAddn & vbNewLine))
-                OldDate = strNAddn
-                NewDate = strOAddn
+                strOldDate = Mid(str, AddnBegin, DateTimeLong)
+                strNewDate = Mid(str, (DateTimeLong + AddnBegin + 1), DateTimeLong)
+                strColl.Add(strOldDate & "  " & strNewDate & vbNewLine)
+                OldDate = strOldDate
+                NewDate = strNewDate
                 AddnTimespan = NewDate - OldDate
                 TheTimeSpanSum += AddnTimespan
                 AddnBegin = AddnBegin + (DateTimeLong * 2 + 1 + vbNewLine.Length)
@@ -207,13 +203,13 @@ Public NotInheritable Class Timemachine
             For A = i To 1 Step -1
 
                 If Num = 0 Then Exit For
-                strAddnTwo += strColl.Item(i)
+                strRecentSessions += strColl.Item(i)
                 i -= 1
                 Num -= 1
             Next
             LabelInfoText = WelcomeText & OpenDateTime & vbNewLine
             LabelInfoText &= "Other:" & vbNewLine
-            LabelInfoText &= strAddnTwo
+            LabelInfoText &= strRecentSessions
             LabelInfo.Text = LabelInfoText
 
         End If
